@@ -173,7 +173,7 @@ Partial Public Class MYBASICCOMPILERFORM
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
-        Assemblyedit.ASSInformation(AssemblyTitleText, AssemblyDescriptionText, AssemblyCompanyText, AssemblyProductText, AssemblyCopyrightText, AssemblyTrademarktext) = UserEventText
+        Assemblyedit.set_ASSInformation(AssemblyTitleText, AssemblyDescriptionText, AssemblyCompanyText, AssemblyProductText, AssemblyCopyrightText, AssemblyTrademarktext, UserEventText)
         ' The pieces are joined in this order: start template, user file, end template, with
         ' nothing put between them.
         MyCode = CompileFüger(APIPath & "Def\Default.ass", MyUserCode, APIPath & "Def\Default.ssa")

@@ -16,13 +16,13 @@ Module Assemblyedit
     ''' </summary>
     Public Sub set_ASSInformation(ByVal ASSTitle As System.Windows.Forms.TextBox, ByVal ASSBeschreibung As System.Windows.Forms.TextBox, ByVal ASSCompanyName As System.Windows.Forms.TextBox, ByVal ASSProductName As System.Windows.Forms.TextBox, ByVal ASSCopyright As System.Windows.Forms.TextBox, ByVal ASSTrendmark As System.Windows.Forms.TextBox, ByVal JourUserEvent As System.Windows.Forms.TextBox)
         ' Only a fully empty field gets "Not-Set"; text made of spaces is kept as typed.
-        If ASSTitle.Text = "" Then ASSTitle_ = "Not-Set" : Else : ASSTitle_ = ASSTitle.Text
-        If ASSBeschreibung.Text = "" Then ASSDescription_ = "Not-Set" : Else : ASSDescription_ = ASSBeschreibung.Text
-        If ASSCompanyName.Text = "" Then ASSCompany_ = "Not-Set" : Else : ASSCompany_ = ASSCompanyName.Text
-        If ASSProductName.Text = "" Then ASSProductName_ = "Not-Set" : Else : ASSProductName_ = ASSProductName.Text
-        If ASSCopyright.Text = "" Then ASSCopyright_ = "Not-Set" : Else : ASSCopyright_ = ASSCopyright.Text
-        If ASSTrendmark.Text = "" Then ASSTrendMark_ = "Not-Set" : Else : ASSTrendMark_ = ASSTrendmark.Text
-        If JourUserEvent.Text = "" Then UserEvent = "Error :-( ihr User-Event muß gesetzt werden !!!" : Else : UserEvent = JourUserEvent.Text
+        If ASSTitle.Text = "" Then ASSTitle_ = "Not-Set" Else ASSTitle_ = ASSTitle.Text
+        If ASSBeschreibung.Text = "" Then ASSDescription_ = "Not-Set" Else ASSDescription_ = ASSBeschreibung.Text
+        If ASSCompanyName.Text = "" Then ASSCompany_ = "Not-Set" Else ASSCompany_ = ASSCompanyName.Text
+        If ASSProductName.Text = "" Then ASSProductName_ = "Not-Set" Else ASSProductName_ = ASSProductName.Text
+        If ASSCopyright.Text = "" Then ASSCopyright_ = "Not-Set" Else ASSCopyright_ = ASSCopyright.Text
+        If ASSTrendmark.Text = "" Then ASSTrendMark_ = "Not-Set" Else ASSTrendMark_ = ASSTrendmark.Text
+        If JourUserEvent.Text = "" Then UserEvent = "Error :-( ihr User-Event muß gesetzt werden !!!" Else UserEvent = JourUserEvent.Text
         set_ASS()
     End Sub
     Private Sub set_ASS()

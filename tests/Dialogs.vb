@@ -69,6 +69,22 @@ Public Class Dialogs
         Return Form
     End Function
 
+    ''' <summary>Makes Folder(Name) a small program that leaves Name & ".ran" when started; True once it has run.</summary>
+    Public Shared Function Started(ByVal Name As String, Optional ByVal Make As Boolean = False) As Boolean
+        Dim Marker As String = Folder(Name & ".ran")
+        If Make Then
+            File.Delete(Marker)
+            File.WriteAllText(Folder(Name), "#!/bin/sh" & vbLf & "touch '" & Marker & "'" & vbLf)
+            Process.Start("chmod", "+x """ & Folder(Name) & """").WaitForExit()
+            Return False
+        End If
+        For Wait As Integer = 1 To 50
+            If File.Exists(Marker) Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
     End Sub

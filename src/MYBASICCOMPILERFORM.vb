@@ -92,9 +92,8 @@ Partial Public Class MYBASICCOMPILERFORM
     End Sub
 
     Private Sub MYFILELIST_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MYFILELIST.DoubleClick
-        ' This path has to match the folder set for MYFILELIST in Load; Windows paths ignore case,
-        ' so "rtf" and "RTF" name the same folder.
-        Dim FileBook As String = APIPath & "rtf\" & MYFILELIST.FileName
+        ' This path has to match the folder set for MYFILELIST in Load, case included.
+        Dim FileBook As String = APIPath & "RTF\" & MYFILELIST.FileName
         MYC.NetCompilerRun(FileBook)
         COMPILERLINETEXT.Text = "Es wurde ein Buch geladen"
         Beep()

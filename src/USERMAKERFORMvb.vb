@@ -6,7 +6,7 @@ Public Class USERMAKERFORMvb
     Private Sub OTHERFILELIST_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim TheFile As String
-        TheFile = APIPath + "txt\" + OTHERFILELIST.FileName
+        TheFile = APIPath + "Txt\" + OTHERFILELIST.FileName
         MYC.NetCompilerRun(TheFile)
         Beep()
 

@@ -64,7 +64,7 @@ Public Class CompileTests
     End Sub
 
     <Fact> Public Sub RunStartsTheChosenProgram()
-        Dialogs.Started("Chosen.exe", True)
+        Dialogs.Script("Chosen.exe")
         Dim Form As MYBASICCOMPILERFORM = Dialogs.MainForm()
         Using New Dialogs(DialogResult.OK, Dialogs.Folder("Chosen.exe"))
             Dialogs.Fire(Form.RUNBUTTON)

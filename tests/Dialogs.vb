@@ -69,17 +69,17 @@ Public Class Dialogs
         Return Form
     End Function
 
-    ''' <summary>Makes Folder(Name) a small program that leaves Name & ".ran" when started; True once it has run.</summary>
-    Public Shared Function Started(ByVal Name As String, Optional ByVal Make As Boolean = False) As Boolean
-        Dim Marker As String = Folder(Name & ".ran")
-        If Make Then
-            File.Delete(Marker)
-            File.WriteAllText(Folder(Name), "#!/bin/sh" & vbLf & "touch '" & Marker & "'" & vbLf)
-            Process.Start("chmod", "+x """ & Folder(Name) & """").WaitForExit()
-            Return False
-        End If
+    ''' <summary>Makes Folder(Name) a small program that leaves Name & ".ran" when started.</summary>
+    Public Shared Sub Script(ByVal Name As String)
+        File.Delete(Folder(Name & ".ran"))
+        File.WriteAllText(Folder(Name), "#!/bin/sh" & vbLf & "touch '" & Folder(Name & ".ran") & "'" & vbLf)
+        Process.Start("chmod", "+x """ & Folder(Name) & """").WaitForExit()
+    End Sub
+
+    ''' <summary>True once Script(Name) has run, waiting up to five seconds.</summary>
+    Public Shared Function Started(ByVal Name As String) As Boolean
         For Wait As Integer = 1 To 50
-            If File.Exists(Marker) Then Return True
+            If File.Exists(Folder(Name & ".ran")) Then Return True
             Threading.Thread.Sleep(100)
         Next
         Return False

@@ -38,9 +38,8 @@ Public Class EditorTests
     End Sub
 
     <Fact> Public Sub DoubleClickOpensTheModuleFile()
-        Using Form As USERMAKERFORMvb = Editor()
-            Dialogs.Started("Txt/Modul.txt", True)
-            Form.OTHERFILELIST.Path = APIPath + "Txt"
+        Using Form As USERMAKERFORMvb = Editor("Modul.txt")
+            Dialogs.Script("Txt/Modul.txt")
             Form.OTHERFILELIST.SelectedItem = "Modul.txt"
             Using New Dialogs()
                 Dialogs.Fire(Form.OTHERFILELIST, "OnDoubleClick")
@@ -54,7 +53,7 @@ Public Class EditorTests
         Directory.CreateDirectory(Dialogs.Folder("RTF"))
         File.WriteAllText(Dialogs.Folder("RTF/Anfang.rtf"), "")
         File.WriteAllText(Dialogs.Folder("RTF/Notiz.txt"), "")
-        Dialogs.Started("RTF/Buch.rtf", True)
+        Dialogs.Script("RTF/Buch.rtf")
         Dim Main As MYBASICCOMPILERFORM = Dialogs.MainForm()
         Assert.Equal(New String() {"Anfang.rtf", "Buch.rtf"}, Main.MYFILELIST.Items.Cast(Of String)().ToArray())
         Main.MYFILELIST.SelectedItem = "Buch.rtf"
@@ -109,7 +108,7 @@ Public Class EditorTests
     <Fact> Public Sub MakeJoinsTheModulesInListOrderAndStopsPastTheLimit()
         Dim Made As String = Dialogs.Folder("User.txt")
         File.Delete(Made)
-        Using Form As USERMAKERFORMvb = Editor("a.txt", "b.txt")
+        Using Form As USERMAKERFORMvb = Editor("a.txt", "b.txt", "Gross.txt")
             File.WriteAllText(Dialogs.Folder("Txt/Gross.txt"), New String("'"c, 131072))
             Put(Form, "b.txt", Form.PLUSBUTTON)
             Put(Form, "a.txt", Form.PLUSBUTTON)
@@ -120,7 +119,6 @@ Public Class EditorTests
             Assert.Equal(Joined, Form.MYQUELLCODETEXT.Text)
             Assert.Equal(Joined & Environment.NewLine, File.ReadAllText(Made))
             File.Delete(Made)
-            Form.OTHERFILELIST.Path = APIPath + "Txt"
             Put(Form, "Gross.txt", Form.PLUSBUTTON)
             Using Answers As New Dialogs(DialogResult.OK, Made, DialogResult.OK)
                 Dialogs.Fire(Form.MAKEEXEBUTTON)

@@ -68,14 +68,13 @@ Module Assemblyedit
         CompletASS(30) = "'"
         CompletASS(31) = "' Die Werte der Assemblyattribute überprüfen"
 
-        ' The field values go between the quotes unchanged, so a value holding a double quote ends
-        ' the attribute string early.
-        CompletASS(32) = "<Assembly: AssemblyTitle(""" + ASSTitle_ + """)> "
-        CompletASS(33) = "<Assembly: AssemblyDescription(""" + ASSDescription_ + """)>"
-        CompletASS(34) = "<Assembly: AssemblyCompany(""" + ASSCompany_ + """)> "
-        CompletASS(35) = "<Assembly: AssemblyProduct(""" + ASSProductName_ + """)>"
-        CompletASS(36) = "<Assembly: AssemblyCopyright(""" + ASSCopyright_ + """)>"
-        CompletASS(37) = "<Assembly: AssemblyTrademark(""" + ASSTrendMark_ + """)>"
+        ' A double quote in a field value is doubled, so it stays inside the attribute string.
+        CompletASS(32) = "<Assembly: AssemblyTitle(""" + Replace(ASSTitle_, """", """""") + """)> "
+        CompletASS(33) = "<Assembly: AssemblyDescription(""" + Replace(ASSDescription_, """", """""") + """)>"
+        CompletASS(34) = "<Assembly: AssemblyCompany(""" + Replace(ASSCompany_, """", """""") + """)> "
+        CompletASS(35) = "<Assembly: AssemblyProduct(""" + Replace(ASSProductName_, """", """""") + """)>"
+        CompletASS(36) = "<Assembly: AssemblyCopyright(""" + Replace(ASSCopyright_, """", """""") + """)>"
+        CompletASS(37) = "<Assembly: AssemblyTrademark(""" + Replace(ASSTrendMark_, """", """""") + """)>"
         CompletASS(38) = "<Assembly: CLSCompliant(True)>"
         CompletASS(39) = "'"
         CompletASS(40) = "'Die folgende GUID ist für die ID der Typbibliothek, wenn dieses Projekt in COM angezeigt wird"
@@ -152,9 +151,7 @@ Module Assemblyedit
         WriteASSFile()
     End Sub
     Private Sub WriteASSFile()
-        ' Any error from opening or writing is passed over, and execution goes on with the next
-        ' statement, so a failed write gives no message.
-        On Error Resume Next
+        ' An error from opening or writing goes to the caller.
         ' The file must already exist. When it doesn't, only the message is shown and nothing is
         ' written.
         If Not System.IO.File.Exists(Application.StartupPath + "\Def\Default.ass") Then

@@ -112,7 +112,7 @@ Partial Public Class MYBASICCOMPILERFORM
 
     Private Sub COMPILEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COMPILEBUTTON.Click
         'Compiler Compilierungs-Versuch
-        On Error Resume Next
+        On Error GoTo CompileFehler
         If (MsgBox("Soll ich jetzt wirklich alles Compelieren ?", 32 + 1, "Programm-Meldung") = MsgBoxResult.Cancel) Then
             Exit Sub
         End If
@@ -180,13 +180,20 @@ Partial Public Class MYBASICCOMPILERFORM
 
         MYC.NetCompilerWählen(False)
         MYC.NetCompilerEinstellen(MYSAVEDIALOG.FileName, KLASSENAMETEXT.Text, USERDLLTEXT.Text, False, False)
-        MYC.NetCompilerCompilen(MyCode)
-
-        COMPILERLINETEXT.Text = "Es wurde alles compeliert"
-        ' Under On Error Resume Next a failing compile call does not leave the handler, so this
-        ' line still runs and the cursor is reset.
+        If MYC.NetCompilerCompilen(MyCode) Then
+            COMPILERLINETEXT.Text = "Es wurde alles compeliert"
+        Else
+            COMPILERLINETEXT.Text = "Error bei Compile-Versuch"
+        End If
         Me.Cursor = Cursors.Default
         Beep()
+        Exit Sub
+CompileFehler:
+        ' A missing or unreadable file, or a failing compiler call, is shown and leaves the error
+        ' status.
+        MsgBox(Err.Description, 0 + 64, "Programm-Meldung")
+        COMPILERLINETEXT.Text = "Error bei Compile-Versuch"
+        Me.Cursor = Cursors.Default
     End Sub
 
     ''' <summary>

@@ -36,7 +36,7 @@ Public Class cNetCompiler
             sperr = True
             Exit Sub
         End If
-        If sperr = True Then Exit Sub
+        sperr = False
         With cpParameters
             .GenerateExecutable = True
             .OutputAssembly = ApplicationName
@@ -54,14 +54,14 @@ Public Class cNetCompiler
             Next
         End With
     End Sub
-    Sub NetCompilerCompilen(ByVal SourceCode As String)
+    Function NetCompilerCompilen(ByVal SourceCode As String) As Boolean
         Dim icc As ICodeCompiler = cdp.CreateCompiler
         Dim cr As CompilerResults
         If SourceCode = "" Then
             MsgBox("Source-Code nicht angegeben !!!", MsgBoxStyle.Information, "Programm-Meldung")
-            Return
+            Return False
         End If
-        If sperr = True Then Exit Sub
+        If sperr = True Then Exit Function
         Dim c1 As String = SourceCode
         cr = icc.CompileAssemblyFromSource(cpParameters, c1)
         If cr.Errors.Count > 0 Then
@@ -72,8 +72,9 @@ Public Class cNetCompiler
             Next
             MessageBox.Show(strErrors, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
+            NetCompilerCompilen = True
         End If
-    End Sub
+    End Function
 
     Sub NetCompilerStarten(ByVal SourceDatei As String)
         Dim icc As ICodeCompiler = cdp.CreateCompiler
@@ -106,7 +107,6 @@ Public Class cNetCompiler
         End Try
     End Sub
     Function SpecialFileLoader(ByVal DateiName As String) As String
-        On Error Resume Next
 
         Dim inEntry, Ergebnis As String
         FileOpen(1, DateiName, OpenMode.Input)
@@ -121,7 +121,6 @@ Public Class cNetCompiler
     End Function
 
     Sub SpecialFileSaver(ByVal DateiName As String, ByVal SourceCode As String)
-        On Error Resume Next
         FileOpen(1, DateiName, OpenMode.Output)
         PrintLine(1, SourceCode)
         Dim fldIC(0) As Integer
@@ -131,7 +130,6 @@ Public Class cNetCompiler
 
     Sub StreamTextSchreiben(ByVal DateiName As String, ByVal DateiText As String)
 
-        On Error Resume Next
         Dim MYENCODING As Encoding
         MYENCODING = Encoding.GetEncoding("iso-8859-1")
         Dim MYQUELLE As New FileStream(DateiName, FileMode.Create, FileAccess.Write)
@@ -142,7 +140,6 @@ Public Class cNetCompiler
     End Sub
     Sub StreamTextLesen(ByVal DateiName As String, ByRef DateiText As String)
 
-        On Error Resume Next
         Dim MYENCODING As Encoding
         MYENCODING = Encoding.GetEncoding("iso-8859-1")
         Dim MYQUELLE As New FileStream(DateiName, FileMode.Open, FileAccess.Read)

@@ -19,6 +19,7 @@ Public Class CompileTests
         Assert.Contains("<Assembly: AssemblyTitle(""Runtime-Liberray"")>", Ass)
         Assert.Contains(vbCrLf & "MyOnEventUser ()" & vbCrLf, Ass)
         Assert.Equal(Ass & Latin1("Def/DefaultUser.txt") & Latin1("Def/Default.ssa"), Form.MYCOMPILETEXT.Text)
+        Assert.Equal("Es wurde alles compeliert", Form.COMPILERLINETEXT.Text)
         Dim Run As New ProcessStartInfo("mono", """" & Exe & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using Program As Process = Process.Start(Run)
             Assert.Equal("Hallo vom User-Event", Program.StandardOutput.ReadToEnd().Trim())
@@ -33,6 +34,35 @@ Public Class CompileTests
         Assert.StartsWith("Kompilierung ist fehlgeschlagen", Shown(1))
         Assert.Contains("'NichtDa' is not declared", Shown(1))
         Assert.False(File.Exists(Dialogs.Folder("Bad.exe")))
+        Assert.Equal("Error bei Compile-Versuch", Form.COMPILERLINETEXT.Text)
+    End Sub
+
+    <Theory>
+    <InlineData("Fehlt.txt")>
+    <InlineData("Def/Default.ssa")>
+    Public Sub CompileReportsAMissingFile(ByVal Missing As String)
+        Dim Form As MYBASICCOMPILERFORM = Dialogs.MainForm()
+        If Missing = "Fehlt.txt" Then Form.USERTEXT.Text = Dialogs.Folder(Missing) Else File.Move(Dialogs.Folder(Missing), Dialogs.Folder("Default.ssa.weg"))
+        Try
+            Assert.Contains(Path.GetFileName(Missing), Compile(Form, Dialogs.Folder("Fehlt.exe"))(1))
+        Finally
+            If Missing <> "Fehlt.txt" Then File.Move(Dialogs.Folder("Default.ssa.weg"), Dialogs.Folder(Missing))
+        End Try
+        Assert.Equal("Error bei Compile-Versuch", Form.COMPILERLINETEXT.Text)
+        Assert.False(File.Exists(Dialogs.Folder("Fehlt.exe")))
+    End Sub
+
+    <Fact> Public Sub SettingsTakeEffectAfterARefusedCall()
+        Dim Exe As String = Dialogs.Folder("Zweiter.exe")
+        File.Delete(Exe)
+        MYC = New cNetCompiler
+        MYC.NetCompilerWählen(False)
+        Using New Dialogs(DialogResult.OK)
+            MYC.NetCompilerEinstellen("", "WinMain", "", True, False)
+        End Using
+        MYC.NetCompilerEinstellen(Exe, "WinMain", "", True, False)
+        MYC.NetCompilerCompilen("Module WinMain" & vbCrLf & "Sub Main()" & vbCrLf & "End Sub" & vbCrLf & "End Module" & vbCrLf)
+        Assert.True(File.Exists(Exe))
     End Sub
 
     <Theory>

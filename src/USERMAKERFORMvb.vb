@@ -71,7 +71,7 @@ Public Class USERMAKERFORMvb
     End Sub
 
     Private Sub SAVEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        On Error Resume Next 'FileWrite
+        On Error GoTo Fehler 'FileWrite
         Dim MyResult As MsgBoxResult
         MyResult = MsgBox("Soll die Liste wirklich gesichert werden ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Programm-Meldung")
         If MyResult = MsgBoxResult.Cancel Then Return
@@ -80,32 +80,39 @@ Public Class USERMAKERFORMvb
             MsgBox("Bitte Ihre Liste vorher zusammen stellen !!!", MsgBoxStyle.Information, "Programm-Meldung")
             Return
         End If
-        MYSAVEDIALOG.ShowDialog()
+        If MYSAVEDIALOG.ShowDialog() <> DialogResult.OK Then Return
         If MYSAVEDIALOG.FileName = "" Then Return
         Cursor = Cursors.WaitCursor
         ListenSaver(MYSAVEDIALOG.FileName)
         Cursor = Cursors.Default
         Beep()
+        Exit Sub
+Fehler:
+        Cursor = Cursors.Default
+        MsgBox(Err.Description, MsgBoxStyle.Information, "Programm-Meldung")
     End Sub
 
     Private Sub LOADBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        On Error Resume Next 'FileRead
+        On Error GoTo Fehler 'FileRead
         Dim MyResult As MsgBoxResult
         MyResult = MsgBox("Soll die Liste wirklich gelesen werden ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Programm-Meldung")
         If MyResult = MsgBoxResult.Cancel Then Return
 
-        MYLOADDIALOG.ShowDialog()
+        If MYLOADDIALOG.ShowDialog() <> DialogResult.OK Then Return
         If MYLOADDIALOG.FileName = "" Then Return
         Cursor = Cursors.WaitCursor
         ListenReader(MYLOADDIALOG.FileName)
         Cursor = Cursors.Default
         Beep()
+        Exit Sub
+Fehler:
+        Cursor = Cursors.Default
+        MsgBox(Err.Description, MsgBoxStyle.Information, "Programm-Meldung")
     End Sub
 
     Private Sub MAKEEXEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' With On Error Resume Next, a failing read or write skips that step and carries on, so
-        ' the cursor is still reset afterwards.
-        On Error Resume Next
+        ' A failing read or write stops the join, resets the cursor and shows the error.
+        On Error GoTo Fehler
         Dim MyResult As MsgBoxResult
         MyResult = MsgBox("Soll ich jetzt wirklich, alles zu User-Quellcode, für's compelieren zusammenbauen ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Programm-Meldung")
         If MyResult = MsgBoxResult.Cancel Then Return
@@ -117,14 +124,14 @@ Public Class USERMAKERFORMvb
             MsgBox("Bitte Ihre Liste vorher zusammen stellen !!!", MsgBoxStyle.Information, "Programm-Meldung")
             Return
         End If
-        MYSAVEDIALOG.ShowDialog()
+        If MYSAVEDIALOG.ShowDialog() <> DialogResult.OK Then Return
         If MYSAVEDIALOG.FileName = "" Then Return
         Cursor = Cursors.WaitCursor
         Dim i As Integer, Datei As String, DateiRead As String, Zusammen As String = ""
         MYQUELLCODETEXT.Text = ""
-        ' Joins items 0 through DummyInteger in list order; each module's text is appended exactly
-        ' as read, with nothing placed between modules.
-        For i = 0 To DummyInteger
+        ' Joins all items in list order; each module's text is appended exactly as read, with
+        ' nothing placed between modules.
+        For i = 0 To MYLIST.Items.Count - 1
             DateiRead = ""
             ' The list holds bare file names, which are resolved against the Txt folder under the
             ' start path.
@@ -144,6 +151,10 @@ Public Class USERMAKERFORMvb
         MYC.StreamTextSchreiben(MYSAVEDIALOG.FileName, Zusammen)
         Cursor = Cursors.Default
         Beep()
+        Exit Sub
+Fehler:
+        Cursor = Cursors.Default
+        MsgBox(Err.Description, MsgBoxStyle.Information, "Programm-Meldung")
     End Sub
 
     '************************************************************************  

@@ -94,6 +94,10 @@ Public Class EditorTests
             Using New Dialogs(DialogResult.OK, List)
                 Dialogs.Fire(Form.SAVEBUTTON)
             End Using
+            Put(Form, "a.txt", Form.PLUSBUTTON)
+            Using New Dialogs(DialogResult.OK, DialogResult.Cancel)
+                Dialogs.Fire(Form.SAVEBUTTON)
+            End Using
         End Using
         Assert.Equal(New String() {"b.txt", "a.txt"}, File.ReadAllLines(List))
         Using Form As USERMAKERFORMvb = Editor("a.txt", "b.txt")
@@ -112,6 +116,7 @@ Public Class EditorTests
             File.WriteAllText(Dialogs.Folder("Txt/Gross.txt"), New String("'"c, 131072))
             Put(Form, "b.txt", Form.PLUSBUTTON)
             Put(Form, "a.txt", Form.PLUSBUTTON)
+            Form.MYLIST.SelectedIndex = 0
             Using New Dialogs(DialogResult.OK, Made)
                 Dialogs.Fire(Form.MAKEEXEBUTTON)
             End Using
@@ -119,6 +124,14 @@ Public Class EditorTests
             Assert.Equal(Joined, Form.MYQUELLCODETEXT.Text)
             Assert.Equal(Joined & Environment.NewLine, File.ReadAllText(Made))
             File.Delete(Made)
+            Using New Dialogs(DialogResult.OK, DialogResult.Cancel)
+                Dialogs.Fire(Form.MAKEEXEBUTTON)
+            End Using
+            Assert.False(File.Exists(Made))
+            Using Answers As New Dialogs(DialogResult.OK, Dialogs.Folder("Fehlt/User.txt"), DialogResult.OK)
+                Dialogs.Fire(Form.MAKEEXEBUTTON)
+                Assert.Contains("Fehlt", Answers.Messages(1))
+            End Using
             Put(Form, "Gross.txt", Form.PLUSBUTTON)
             Using Answers As New Dialogs(DialogResult.OK, Made, DialogResult.OK)
                 Dialogs.Fire(Form.MAKEEXEBUTTON)

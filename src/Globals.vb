@@ -6,6 +6,6 @@ Module Globals
     Public APIPath As String
     Public MYC As cNetCompiler
     Public MYUSERREG As New cOTHERUSERREG
-    Public DummyInteger As Integer
-    Public DummyFile As String
+    Public ListPosition As Integer
+    Public ChosenModule As String
 End Module

@@ -42,7 +42,7 @@ Partial Public Class MYBASICCOMPILERFORM
         If (MYUSERREG.CheckEXE(APIPath & "CALNELIA Basic-Compiler.exe", "CALNELIA Basic-Compiler.exe", 163840) = True) Then
             ' Exe Okay
             MYFILELIST.Path = APIPath & "RTF"
-            DummyInteger = -1
+            ListPosition = -1
             ' MYC is created only here. The book list, Run and Compile handlers all call it, so
             ' this has to happen before the form takes any input.
             MYC = New cNetCompiler

@@ -14,49 +14,49 @@ Public Class USERMAKERFORMvb
 
     Private Sub OTHERFILELIST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Keeps the chosen file name for the Plus and Insert buttons.
-        DummyFile = OTHERFILELIST.FileName
+        ChosenModule = OTHERFILELIST.FileName
         Beep()
     End Sub
 
     Private Sub MYLIST_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' SelectedIndex is -1 when nothing is selected, which makes Cut, Insert, Save and Make
         ' refuse to run.
-        DummyInteger = MYLIST.SelectedIndex
+        ListPosition = MYLIST.SelectedIndex
         Beep()
     End Sub
 
     Private Sub PLUSBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If DummyFile = "" Then Return
-        MYLIST.Items.Add(DummyFile)
-        DummyInteger = DummyInteger + 1
+        If ChosenModule = "" Then Return
+        MYLIST.Items.Add(ChosenModule)
+        ListPosition = ListPosition + 1
         Beep()
     End Sub
 
     Private Sub MINUSBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If DummyInteger < 0 Then Return
+        If ListPosition < 0 Then Return
         MYLIST.Items.RemoveAt(MYLIST.Items.Count - 1)
-        ' Always removes the last entry, not the selected one, then points DummyInteger at the new
+        ' Always removes the last entry, not the selected one, then points ListPosition at the new
         ' last index, or -1 once the list is empty.
-        DummyInteger = MYLIST.Items.Count - 1
+        ListPosition = MYLIST.Items.Count - 1
         Beep()
     End Sub
 
     Private Sub ICUTBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If DummyInteger < 0 Then Return
-        MYLIST.Items.RemoveAt(DummyInteger)
+        If ListPosition < 0 Then Return
+        MYLIST.Items.RemoveAt(ListPosition)
         ' Moves back to the previous entry; cutting entry 0 leaves -1, which blocks Cut and Insert
         ' until something is selected.
-        DummyInteger = DummyInteger - 1
+        ListPosition = ListPosition - 1
         Beep()
     End Sub
 
     Private Sub IINSTERBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If DummyFile = "" Then Return
-        If DummyInteger < 0 Then Return
-        MYLIST.Items.Insert(DummyInteger, DummyFile)
-        ' Insert at index k shifts the old item to k+1, so after the increment DummyInteger points
+        If ChosenModule = "" Then Return
+        If ListPosition < 0 Then Return
+        MYLIST.Items.Insert(ListPosition, ChosenModule)
+        ' Insert at index k shifts the old item to k+1, so after the increment ListPosition points
         ' at that same item again and repeated inserts stack up in front of it in click order.
-        DummyInteger = DummyInteger + 1
+        ListPosition = ListPosition + 1
         Beep()
     End Sub
 
@@ -67,7 +67,7 @@ Public Class USERMAKERFORMvb
         If MyResult = MsgBoxResult.Cancel Then Return
         MYLIST.Items.Clear()
         MYQUELLCODETEXT.Text = ""
-        DummyInteger = -1
+        ListPosition = -1
     End Sub
 
     Private Sub SAVEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -76,7 +76,7 @@ Public Class USERMAKERFORMvb
         MyResult = MsgBox("Soll die Liste wirklich gesichert werden ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Programm-Meldung")
         If MyResult = MsgBoxResult.Cancel Then Return
 
-        If DummyInteger < 0 Then
+        If ListPosition < 0 Then
             MsgBox("Bitte Ihre Liste vorher zusammen stellen !!!", MsgBoxStyle.Information, "Programm-Meldung")
             Return
         End If
@@ -116,7 +116,7 @@ Fehler:
         Dim MyResult As MsgBoxResult
         MyResult = MsgBox("Soll ich jetzt wirklich, alles zu User-Quellcode, für's compelieren zusammenbauen ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Programm-Meldung")
         If MyResult = MsgBoxResult.Cancel Then Return
-        If DummyInteger < 0 Then
+        If ListPosition < 0 Then
             MsgBox("Bitte Ihre Liste vorher zusammen stellen !!!", MsgBoxStyle.Information, "Programm-Meldung")
             Return
         End If
@@ -162,14 +162,14 @@ Fehler:
     '************************************************************************  
     Private Sub ListenReader(ByVal DateiName As String)
         MYLIST.Items.Clear() 'Ist Listbox leer
-        ' After reading n lines, DummyInteger ends at n - 1; an empty file leaves it at -1.
-        DummyInteger = -1 'Zähler zurück setzen
+        ' After reading n lines, ListPosition ends at n - 1; an empty file leaves it at -1.
+        ListPosition = -1 'Zähler zurück setzen
         FileOpen(1, DateiName, OpenMode.Input, OpenAccess.Read, -1) 'Datei ist da, also auf lesen schalten
         While Not EOF(1)    'bis ende
             Dim xString As String
             xString = LineInput(1)  'Text von Datei holen
             MYLIST.Items.Add(xString)    'mein Text holen
-            DummyInteger = DummyInteger + 1    'Zähler + 1
+            ListPosition = ListPosition + 1    'Zähler + 1
         End While
         FileClose(1)  'Datei schliessen ( leider ! )
     End Sub
@@ -178,7 +178,7 @@ Fehler:
     'für's schnellere Ablegen ab sofort nullInitzialisierung 
     '************************************************************************  
     Private Sub ListenSaver(ByVal DateiName As String)
-        If DummyInteger < 0 Then Return
+        If ListPosition < 0 Then Return
         ' Datei ist da, also auf Schreiben schalten !!!
         FileOpen(1, DateiName, OpenMode.Output, OpenAccess.Write, -1)
         Dim i As Integer
@@ -195,7 +195,7 @@ Fehler:
         APIPath = Windows.Forms.Application.StartupPath + "\"
         OTHERFILELIST.Path = APIPath + "Txt"
         ' -1 means the list is empty, so the buttons that need a list refuse to run.
-        DummyInteger = -1
+        ListPosition = -1
     End Sub
 
     ''' <summary>

@@ -64,7 +64,7 @@ Public Class Dialogs
         APIPath = Application.StartupPath & "\"
         Directory.CreateDirectory(Folder("RTF"))
         Form.MYFILELIST.Path = APIPath & "RTF"
-        DummyInteger = -1
+        ListPosition = -1
         MYC = New cNetCompiler
         Return Form
     End Function

@@ -70,18 +70,18 @@ Public Class EditorTests
             Put(Form, "b.txt", Form.PLUSBUTTON)
             Put(Form, "c.txt", Form.IINSTERBUTTON)
             Assert.Equal(New String() {"a.txt", "c.txt", "b.txt"}, Items(Form))
-            Assert.Equal(2, DummyInteger)
+            Assert.Equal(2, ListPosition)
             Form.MYLIST.SelectedIndex = 0
             Dialogs.Fire(Form.ICUTBUTTON)
             Assert.Equal(New String() {"c.txt", "b.txt"}, Items(Form))
-            Assert.True(DummyInteger < 0)
+            Assert.True(ListPosition < 0)
             Dialogs.Fire(Form.MINUSBUTTON)
             Dialogs.Fire(Form.ICUTBUTTON)
             Assert.Equal(2, Form.MYLIST.Items.Count)
             Form.MYLIST.SelectedIndex = 0
             Dialogs.Fire(Form.MINUSBUTTON)
             Assert.Equal(New String() {"c.txt"}, Items(Form))
-            Assert.Equal(0, DummyInteger)
+            Assert.Equal(0, ListPosition)
         End Using
     End Sub
 
@@ -105,7 +105,7 @@ Public Class EditorTests
                 Dialogs.Fire(Form.LOADBUTTON)
             End Using
             Assert.Equal(New String() {"b.txt", "a.txt"}, Items(Form))
-            Assert.Equal(1, DummyInteger)
+            Assert.Equal(1, ListPosition)
         End Using
     End Sub
 
@@ -163,7 +163,7 @@ Public Class EditorTests
                 Dialogs.Fire(Form.CLEARBUTTON)
             End Using
             Assert.Equal(0, Form.MYLIST.Items.Count)
-            Assert.Equal(-1, DummyInteger)
+            Assert.Equal(-1, ListPosition)
         End Using
     End Sub
 

@@ -62,8 +62,7 @@ Public Class cNetCompiler
             Return False
         End If
         If sperr = True Then Exit Function
-        Dim c1 As String = SourceCode
-        cr = icc.CompileAssemblyFromSource(cpParameters, c1)
+        cr = icc.CompileAssemblyFromSource(cpParameters, SourceCode)
         If cr.Errors.Count > 0 Then
             Dim strErrors As String = "Kompilierung ist fehlgeschlagen" + vbCrLf
             Dim ce As CompilerError
@@ -84,8 +83,7 @@ Public Class cNetCompiler
             Return
         End If
         If sperr = True Then Exit Sub
-        Dim c1 As String = SourceDatei
-        cr = icc.CompileAssemblyFromFile(cpParameters, c1)
+        cr = icc.CompileAssemblyFromFile(cpParameters, SourceDatei)
         If cr.Errors.Count > 0 Then
             Dim strErrors As String = "Kompilierung ist fehlgeschlagen" + vbCrLf
             Dim ce As CompilerError
@@ -115,17 +113,13 @@ Public Class cNetCompiler
             Ergebnis &= inEntry
         End While
         SpecialFileLoader = Ergebnis
-        Dim fldIC(0) As Integer
-        fldIC(0) = 1
-        FileClose(fldIC)
+        FileClose(1)
     End Function
 
     Sub SpecialFileSaver(ByVal DateiName As String, ByVal SourceCode As String)
         FileOpen(1, DateiName, OpenMode.Output)
         PrintLine(1, SourceCode)
-        Dim fldIC(0) As Integer
-        fldIC(0) = 1
-        FileClose(fldIC)
+        FileClose(1)
     End Sub
 
     Sub StreamTextSchreiben(ByVal DateiName As String, ByVal DateiText As String)

@@ -155,8 +155,7 @@ Module Assemblyedit
         ' The file must already exist. When it doesn't, only the message is shown and nothing is
         ' written.
         If Not System.IO.File.Exists(Application.StartupPath + "\Def\Default.ass") Then
-            ' 16 + 0 means the critical icon with an OK button only.
-            MsgBox("Assembly Teil (Default.ass) war nicht vorhanden die Datei wurde Erstellt" + vbNewLine + "Bitte widerholen sie den Vorgang!", 16 + 0, "Fehler im Modul Assembly Edit © by N.N. [Fehler Typ: File not Exist (Default.ass)]")
+            MsgBox("Assembly Teil (Default.ass) war nicht vorhanden die Datei wurde Erstellt" + vbNewLine + "Bitte widerholen sie den Vorgang!", MsgBoxStyle.Critical, "Fehler im Modul Assembly Edit © by N.N. [Fehler Typ: File not Exist (Default.ass)]")
             Exit Sub
         End If
         ' Output mode replaces the whole file content. File number 1 must not already be open

@@ -19,9 +19,8 @@ Partial Public Class MYBASICCOMPILERFORM
     Private Sub MYBASICCOMPILERFORM_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         'Vor dem schliessen
         Beep()
-        ' Style 32 + 1 shows a question icon with OK and Cancel. Only OK lets the form close;
-        ' Cancel, or closing the box, keeps it open.
-        If (MsgBox("Soll das Programm wirklich beendet werden ???", 32 + 1, "System-Meldung") = MsgBoxResult.Ok) Then
+        ' Only OK lets the form close; Cancel, or closing the box, keeps it open.
+        If (MsgBox("Soll das Programm wirklich beendet werden ???", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "System-Meldung") = MsgBoxResult.Ok) Then
 
             e.Cancel = False
 
@@ -113,7 +112,7 @@ Partial Public Class MYBASICCOMPILERFORM
     Private Sub COMPILEBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles COMPILEBUTTON.Click
         'Compiler Compilierungs-Versuch
         On Error GoTo CompileFehler
-        If (MsgBox("Soll ich jetzt wirklich alles Compelieren ?", 32 + 1, "Programm-Meldung") = MsgBoxResult.Cancel) Then
+        If (MsgBox("Soll ich jetzt wirklich alles Compelieren ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Programm-Meldung") = MsgBoxResult.Cancel) Then
             Exit Sub
         End If
         If (MYSAVEDIALOG.ShowDialog() <> DialogResult.OK) Then Exit Sub
@@ -125,25 +124,25 @@ Partial Public Class MYBASICCOMPILERFORM
         ' Each required field is checked before any file is read. An empty one shows a message,
         ' sets the error status and stops.
         If (KLASSENAMETEXT.Text = "") Then
-            MsgBox("Start-Klasse/Mode wurde NICHT angegeben !!!", 0 + 64, "Programm-Meldung")
+            MsgBox("Start-Klasse/Mode wurde NICHT angegeben !!!", MsgBoxStyle.Information, "Programm-Meldung")
             COMPILERLINETEXT.Text = "Error bei Compile-Versuch"
             Exit Sub
         End If
 
         If (USERDLLTEXT.Text = "") Then
-            MsgBox("User DLL/DLL's wurden NICHT angegeben !!!", 0 + 64, "Programm-Meldung")
+            MsgBox("User DLL/DLL's wurden NICHT angegeben !!!", MsgBoxStyle.Information, "Programm-Meldung")
             COMPILERLINETEXT.Text = "Error bei Compile-Versuch"
             Exit Sub
         End If
 
         If (USERTEXT.Text = "") Then
-            MsgBox("Ihre User-Datei wurden NICHT angegeben !!!", 0 + 64, "Programm-Meldung")
+            MsgBox("Ihre User-Datei wurden NICHT angegeben !!!", MsgBoxStyle.Information, "Programm-Meldung")
             COMPILERLINETEXT.Text = "Error bei Compile-Versuch"
             Exit Sub
         End If
 
         If (UserEventText.Text = "") Then
-            MsgBox("Ihre USER-EVENT wurden NICHT angegeben !!!", 0 + 64, "Programm-Meldung")
+            MsgBox("Ihre USER-EVENT wurden NICHT angegeben !!!", MsgBoxStyle.Information, "Programm-Meldung")
             COMPILERLINETEXT.Text = "Error bei Compile-Versuch"
             Exit Sub
         End If
@@ -167,7 +166,7 @@ Partial Public Class MYBASICCOMPILERFORM
         ' A user file over 131072 bytes (128 KB) is refused before the wait cursor is set or any
         ' template is read.
         If (FileLen(MyUserCode) > 131072) Then
-            MsgBox("Ihre Programm-Code ist ZU groß !!!", 0 + 64, "Programm-Meldung")
+            MsgBox("Ihre Programm-Code ist ZU groß !!!", MsgBoxStyle.Information, "Programm-Meldung")
             COMPILERLINETEXT.Text = "Error bei Programm-Memory"
             Exit Sub
         End If
@@ -191,7 +190,7 @@ Partial Public Class MYBASICCOMPILERFORM
 CompileFehler:
         ' A missing or unreadable file, or a failing compiler call, is shown and leaves the error
         ' status.
-        MsgBox(Err.Description, 0 + 64, "Programm-Meldung")
+        MsgBox(Err.Description, MsgBoxStyle.Information, "Programm-Meldung")
         COMPILERLINETEXT.Text = "Error bei Compile-Versuch"
         Me.Cursor = Cursors.Default
     End Sub
@@ -240,7 +239,7 @@ CompileFehler:
 
     Private Sub CLEARBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CLEARBUTTON.Click
         '--> Löschen
-        If (MsgBox("Soll ich jetzt wirklich alles gelöscht ?", 32 + 1, "Programm-Meldung") = MsgBoxResult.Cancel) Then
+        If (MsgBox("Soll ich jetzt wirklich alles gelöscht ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Programm-Meldung") = MsgBoxResult.Cancel) Then
             Exit Sub
         End If
         MYCOMPILETEXT.Text = ""
@@ -256,7 +255,7 @@ CompileFehler:
     Private Sub RUNBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RUNBUTTON.Click
         '--> Run-Button auführen
         On Error Resume Next
-        If (MsgBox("Soll ich jetzt wirklich ein Programm testen ?", 32 + 1, "Programm-Meldung") = MsgBoxResult.Cancel) Then
+        If (MsgBox("Soll ich jetzt wirklich ein Programm testen ?", MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, "Programm-Meldung") = MsgBoxResult.Cancel) Then
             Exit Sub
         End If
         If (MYLOADDIALOG.ShowDialog() <> DialogResult.OK) Then Exit Sub
